@@ -13,7 +13,7 @@ namespace CsNetAp
 		/// This field initializer runs when the form is built, before InitializeComponent in the
 		/// constructor.
 		/// </summary>
-		private bool blnNonMsgNet = MessageBox.NonMsgNet_Init();
+		private bool blnNonMsgNet = NonMsgNet.MessageBox.NonMsgNet_Init();
 		
 		public Form1()
 		{
