@@ -1,4 +1,3 @@
-using System.Drawing;
 using System.Linq;
 using System.Windows.Forms;
 using NonMsgNet;
@@ -24,12 +23,11 @@ namespace CsNetAp.Tests
 				var lstBoxes = Box.Answer(((Button)frmMain.Controls[strButton]).PerformClick, b => b.Buttons[0]);
 				
 				Assert.Equal(8, lstBoxes.Count);
-				Icon icoSystem = strSystemIcon == null ? null : (Icon)typeof(SystemIcons).GetProperty(strSystemIcon).GetValue(null);
 				foreach (Box box in lstBoxes)
 				{
 					Assert.Equal(blnAddOn, box.AddOn);
 					Assert.Equal("タイトル", box.Caption);
-					Assert.Equal(Box.Png(icoSystem == null ? null : icoSystem.ToBitmap()), box.Icon);
+					Assert.Equal(Box.Png(strSystemIcon), box.Icon);
 					Assert.Equal(strButtons, string.Join("|", box.Buttons));
 				}
 				if (blnAddOn)

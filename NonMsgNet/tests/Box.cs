@@ -71,6 +71,14 @@ namespace NonMsgNet.Tests
 		}
 		
 		/// <summary>
+		/// The named SystemIcons icon as PNG bytes; null for none.
+		/// </summary>
+		public static byte[] Png(string strSystemIcon)
+		{
+			return strSystemIcon == null ? null : Png(((Icon)typeof(SystemIcons).GetProperty(strSystemIcon).GetValue(null)).ToBitmap());
+		}
+		
+		/// <summary>
 		/// The image as PNG bytes, to compare two images; null for none.
 		/// </summary>
 		public static byte[] Png(Image img)

@@ -1,4 +1,3 @@
-using System.Drawing;
 using System.Linq;
 using System.Windows.Forms;
 using Xunit;
@@ -45,8 +44,7 @@ namespace NonMsgNet.Tests
 			Assert.True(box.AddOn);
 			Assert.Equal("タイトル", box.Caption);
 			Assert.Equal("1行目\n2行目\n3行目", box.Text);
-			Icon icoSystem = strSystemIcon == null ? null : (Icon)typeof(SystemIcons).GetProperty(strSystemIcon).GetValue(null);
-			Assert.Equal(Box.Png(icoSystem == null ? null : icoSystem.ToBitmap()), box.Icon);
+			Assert.Equal(Box.Png(strSystemIcon), box.Icon);
 			Assert.Equal(strButtons, string.Join("|", box.Buttons));
 			Assert.Equal(box.Buttons[(int)defaultButton >> 8], lstBoxes[0].Focused);
 			Assert.Equal(strEscape, box.Escape);
