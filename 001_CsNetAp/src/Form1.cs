@@ -1,7 +1,6 @@
 using System;
 using System.Windows.Forms;
 using NonMsgNet;
-using Microsoft.VisualBasic.CompilerServices;
 using Microsoft.VisualBasic;
 using System.Drawing;
 namespace CsNetAp
@@ -134,10 +133,10 @@ namespace CsNetAp
 		{
 			
 			MessageBoxButtons buttons = default(MessageBoxButtons);
-			MessageBoxIcon icon = default(MessageBoxIcon);
+			MessageBoxIcon icon = MessageBoxIcon.None;
 			int i = 0;
 			string strPrompt = null;
-			string strPrompt2 = null;
+			string strStartChar = null;
 			bool blnLarge = false;
 			
 			
@@ -145,7 +144,7 @@ namespace CsNetAp
 			// any sender not matched here falls to the last branch, which is Button6.
 			if (object.ReferenceEquals(sender, Button1))
 			{
-				// Icon stays at its default, so Button1's boxes show no icon.
+				// Icon stays None, so Button1's boxes show no icon.
 				buttons = MessageBoxButtons.OK;
 			}
 			else if (object.ReferenceEquals(sender, Button2))
@@ -183,8 +182,7 @@ namespace CsNetAp
 			// Each sample has a short first line, then a much longer second line. This checks how
 			// the box sizes and wraps long text of each character width.
 			strPrompt = "1234567890\n12345678901234567890123456789012345678901234567890123456789012345678901234567890123456789012345678901234567890123456789012345678901234567890123456789012345678901234567890123456789012345678901234567890";
-			MessageBoxDefaultButton dbbtn;
-			dbbtn = MessageBoxDefaultButton.Button1;
+			MessageBoxDefaultButton defaultButton = MessageBoxDefaultButton.Button1;
 			
 			
 			// A value of 0 means no MessageBoxOptions flags are set.
@@ -192,40 +190,40 @@ namespace CsNetAp
 			
 			// Each Show call blocks until its box closes, so the eight boxes appear one after
 			// another. The returned result is not used.
-			NonMsgNet.MsgBoxClass.Show(strPrompt, "タイトル", buttons, icon, dbbtn, BoxOption, blnLarge);
+			NonMsgNet.MsgBoxClass.Show(strPrompt, "タイトル", buttons, icon, defaultButton, BoxOption, blnLarge);
 			
 			strPrompt = "１２３４５６７８９０\n１２３４５６７８９０１２３４５６７８９０１２３４５６７８９０１２３４５６７８９０１２３４５６７８９０１２３４５６７８９０１２３４５６７８９０１２３４５６７８９０１２３４５６７８９０１２３４５６７８９０";
-			NonMsgNet.MsgBoxClass.Show(strPrompt, "タイトル", buttons, icon, dbbtn, BoxOption, blnLarge);
+			NonMsgNet.MsgBoxClass.Show(strPrompt, "タイトル", buttons, icon, defaultButton, BoxOption, blnLarge);
 			
 			strPrompt = "ABCDEFGHIJKLMN\nABCDEFGHIJKLMNOPQRSTUVWXYZABCDEFGHIJKLMNOPQRSTUVWXYZABCDEFGHIJKLMNOPQRSTUVWXYZABCDEFGHIJKLMNOPQRSTUVWXYZABCDEFGHIJKLMNOPQRSTUVWXYZABCDEFGHIJKLMNOPQRSTUVWXYZABCDEFGHIJKLMNOPQRSTUVWXYZABCDEFGHIJKLMNOPQRSTUVWXYZ";
-			NonMsgNet.MsgBoxClass.Show(strPrompt, "タイトル", buttons, icon, dbbtn, BoxOption, blnLarge);
+			NonMsgNet.MsgBoxClass.Show(strPrompt, "タイトル", buttons, icon, defaultButton, BoxOption, blnLarge);
 			
 			strPrompt = "ＡＢＣＤＥＦＧＨＩＪ\nＡＢＣＤＥＦＧＨＩＪＫＬＭＮＯＰＱＲＳＴＵＶＷＸＹＺＡＢＣＤＥＦＧＨＩＪＫＬＭＮＯＰＱＲＳＴＵＶＷＸＹＺＡＢＣＤＥＦＧＨＩＪＫＬＭＮＯＰＱＲＳＴＵＶＷＸＹＺＡＢＣＤＥＦＧＨＩＪＫＬＭＮＯＰＱＲＳＴＵＶＷＸＹＺ";
-			NonMsgNet.MsgBoxClass.Show(strPrompt, "タイトル", buttons, icon, dbbtn, BoxOption, blnLarge);
+			NonMsgNet.MsgBoxClass.Show(strPrompt, "タイトル", buttons, icon, defaultButton, BoxOption, blnLarge);
 			
 			strPrompt = "ｱｲｳｴｵｶｷｸｹｺｻｼｽ\nｱｲｳｴｵｶｷｸｹｺｻｼｽｾｿﾀﾁﾂﾃﾄﾅﾆﾇﾈﾉﾊﾋﾌﾍﾎﾏﾐﾑﾒﾓﾔｲﾕｴﾖﾗﾘﾙﾚﾛﾜﾝｱｲｳｴｵｶｷｸｹｺｻｼｽｾｿﾀﾁﾂﾃﾄﾅﾆﾇﾈﾉﾊﾋﾌﾍﾎﾏﾐﾑﾒﾓﾔｲﾕｴﾖﾗﾘﾙﾚﾛﾜﾝｱｲｳｴｵｶｷｸｹｺｻｼｽｾｿﾀﾁﾂﾃﾄﾅﾆﾇﾈﾉﾊﾋﾌﾍﾎﾏﾐﾑﾒﾓﾔｲﾕｴﾖﾗﾘﾙﾚﾛﾜﾝｱｲｳｴｵｶｷｸｹｺｻｼｽｾｿﾀﾁﾂﾃﾄﾅﾆﾇﾈﾉﾊﾋﾌﾍﾎﾏﾐﾑﾒﾓﾔｲﾕｴﾖﾗﾘﾙﾚﾛﾜﾝ";
-			NonMsgNet.MsgBoxClass.Show(strPrompt, "タイトル", buttons, icon, dbbtn, BoxOption, blnLarge);
+			NonMsgNet.MsgBoxClass.Show(strPrompt, "タイトル", buttons, icon, defaultButton, BoxOption, blnLarge);
 			
 			strPrompt = "アイウエオカキクケコ\nアイウエオカキクケコサシスセソタチツテトナニヌネノハヒフヘホマミムメモヤイユエヨワンアイウエオカキクケコサシスセソタチツテトナニヌネノハヒフヘホマミムメモヤイユエヨワン";
-			NonMsgNet.MsgBoxClass.Show(strPrompt, "タイトル", buttons, icon, dbbtn, BoxOption, blnLarge);
+			NonMsgNet.MsgBoxClass.Show(strPrompt, "タイトル", buttons, icon, defaultButton, BoxOption, blnLarge);
 			
 			strPrompt = "あいうえおかきくけこ\nあいうえおかきくけこさしすせそたちつてとなにぬねのはひふへほまみむめもやいゆえよわんあいうえおかきくけこさしすせそたちつてとなにぬねのはひふへほまみむめもやいゆえよわん";
-			NonMsgNet.MsgBoxClass.Show(strPrompt, "タイトル", buttons, icon, dbbtn, BoxOption, blnLarge);
+			NonMsgNet.MsgBoxClass.Show(strPrompt, "タイトル", buttons, icon, defaultButton, BoxOption, blnLarge);
 			
 			// This builds 100 characters with consecutive codes, starting at the Asc code of 亜.
 			// For example, i = 0 adds 亜 itself. After the tenth character (i = 9) a line break is
 			// added, so the text is 10 characters, a break, then 90 characters.
 			strPrompt = "";
-			strPrompt2 = "亜";
+			strStartChar = "亜";
 			for (i = 0; i <= 99; i++)
 			{
-				strPrompt = strPrompt + Strings.Chr(Strings.Asc(strPrompt2) + i);
+				strPrompt = strPrompt + Strings.Chr(Strings.Asc(strStartChar) + i);
 				if (i == 9)
 				{
 					strPrompt = strPrompt + "\n";
 				}
 			}
-			NonMsgNet.MsgBoxClass.Show(strPrompt, "タイトル", buttons, icon, dbbtn, BoxOption, blnLarge);
+			NonMsgNet.MsgBoxClass.Show(strPrompt, "タイトル", buttons, icon, defaultButton, BoxOption, blnLarge);
 			
 			NonMsgNet.MsgBoxClass.Enable = true;
 		}
