@@ -17,7 +17,7 @@ Public Class Form1
         Dim buttons As MessageBoxButtons
         Dim msg As String
         Dim startChar As String
-        Dim bln As Boolean = False
+        Dim blnLarge As Boolean = False
         Dim offset As Integer
         Dim icon As MessageBoxIcon = MessageBoxIcon.None
         If sender Is Button1 Then
@@ -34,14 +34,14 @@ Public Class Form1
         ElseIf sender Is Button5 Then
             buttons = MessageBoxButtons.YesNoCancel
             icon = MessageBoxIcon.Stop
-            bln = True
+            blnLarge = True
         Else
             ' Only Button6 turns the add-on box off. Enable is set back to True only at the end of
             ' the handler, so an exception in any of the eight calls leaves it off.
             MsgBoxClass.Enable = False
             buttons = MessageBoxButtons.YesNoCancel
             icon = MessageBoxIcon.Stop
-            bln = True
+            blnLarge = True
         End If
 
 
@@ -60,39 +60,39 @@ Public Class Form1
                      "1234567890"
         ' Return values are ignored. All eight messages are shown in turn with the same buttons,
         ' icon and flag.
-        MsgBoxClass.Show(msg, "タイトル", buttons, icon, MessageBoxDefaultButton.Button1, 0, bln)
+        MsgBoxClass.Show(msg, "タイトル", buttons, icon, MessageBoxDefaultButton.Button1, 0, blnLarge)
 
         msg = "１２３４５６７８９０" & vbCrLf & "１２３４５６７８９０" & _
                      "１２３４５６７８９０" & "１２３４５６７８９０" & _
                      "１２３４５６７８９０" & "１２３４５６７８９０" & _
                      "１２３４５６７８９０" & "１２３４５６７８９０" & _
                      "１２３４５６７８９０" & "１２３４５６７８９０"
-        MsgBoxClass.Show(msg, "タイトル", buttons, icon, MessageBoxDefaultButton.Button1, 0, bln)
+        MsgBoxClass.Show(msg, "タイトル", buttons, icon, MessageBoxDefaultButton.Button1, 0, blnLarge)
 
         msg = "ABCDEFGHIJKLMN" & vbCrLf & "ABCDEFGHIJKLMNOPQRSTUVWXYZ" & _
                      "ABCDEFGHIJKLMNOPQRSTUVWXYZ" & "ABCDEFGHIJKLMNOPQRSTUVWXYZ" & _
                      "ABCDEFGHIJKLMNOPQRSTUVWXYZ" & "ABCDEFGHIJKLMNOPQRSTUVWXYZ" & _
                      "ABCDEFGHIJKLMNOPQRSTUVWXYZ" & "ABCDEFGHIJKLMNOPQRSTUVWXYZ" & _
                      "ABCDEFGHIJKLMNOPQRSTUVWXYZ"
-        MsgBoxClass.Show(msg, "タイトル", buttons, icon, MessageBoxDefaultButton.Button1, 0, bln)
+        MsgBoxClass.Show(msg, "タイトル", buttons, icon, MessageBoxDefaultButton.Button1, 0, blnLarge)
 
         msg = "ＡＢＣＤＥＦＧＨＩＪ" & vbCrLf & "ＡＢＣＤＥＦＧＨＩＪＫＬＭＮＯＰＱＲＳＴＵＶＷＸＹＺ" & _
                      "ＡＢＣＤＥＦＧＨＩＪＫＬＭＮＯＰＱＲＳＴＵＶＷＸＹＺ" & "ＡＢＣＤＥＦＧＨＩＪＫＬＭＮＯＰＱＲＳＴＵＶＷＸＹＺ" & _
                      "ＡＢＣＤＥＦＧＨＩＪＫＬＭＮＯＰＱＲＳＴＵＶＷＸＹＺ"
-        MsgBoxClass.Show(msg, "タイトル", buttons, icon, MessageBoxDefaultButton.Button1, 0, bln)
+        MsgBoxClass.Show(msg, "タイトル", buttons, icon, MessageBoxDefaultButton.Button1, 0, blnLarge)
 
         msg = "ｱｲｳｴｵｶｷｸｹｺｻｼｽ" & vbCrLf & "ｱｲｳｴｵｶｷｸｹｺｻｼｽｾｿﾀﾁﾂﾃﾄﾅﾆﾇﾈﾉﾊﾋﾌﾍﾎﾏﾐﾑﾒﾓﾔｲﾕｴﾖﾗﾘﾙﾚﾛﾜﾝ" & _
                      "ｱｲｳｴｵｶｷｸｹｺｻｼｽｾｿﾀﾁﾂﾃﾄﾅﾆﾇﾈﾉﾊﾋﾌﾍﾎﾏﾐﾑﾒﾓﾔｲﾕｴﾖﾗﾘﾙﾚﾛﾜﾝ" & "ｱｲｳｴｵｶｷｸｹｺｻｼｽｾｿﾀﾁﾂﾃﾄﾅﾆﾇﾈﾉﾊﾋﾌﾍﾎﾏﾐﾑﾒﾓﾔｲﾕｴﾖﾗﾘﾙﾚﾛﾜﾝ" & _
                      "ｱｲｳｴｵｶｷｸｹｺｻｼｽｾｿﾀﾁﾂﾃﾄﾅﾆﾇﾈﾉﾊﾋﾌﾍﾎﾏﾐﾑﾒﾓﾔｲﾕｴﾖﾗﾘﾙﾚﾛﾜﾝ"
-        MsgBoxClass.Show(msg, "タイトル", buttons, icon, MessageBoxDefaultButton.Button1, 0, bln)
+        MsgBoxClass.Show(msg, "タイトル", buttons, icon, MessageBoxDefaultButton.Button1, 0, blnLarge)
 
         msg = "アイウエオカキクケコ" & vbCrLf & "アイウエオカキクケコサシスセソタチツテトナニヌネノハヒフヘホマミムメモヤイユエヨワン" & _
                      "アイウエオカキクケコサシスセソタチツテトナニヌネノハヒフヘホマミムメモヤイユエヨワン"
-        MsgBoxClass.Show(msg, "タイトル", buttons, icon, MessageBoxDefaultButton.Button1, 0, bln)
+        MsgBoxClass.Show(msg, "タイトル", buttons, icon, MessageBoxDefaultButton.Button1, 0, blnLarge)
 
         msg = "あいうえおかきくけこ" & vbCrLf & "あいうえおかきくけこさしすせそたちつてとなにぬねのはひふへほまみむめもやいゆえよわん" & _
                      "あいうえおかきくけこさしすせそたちつてとなにぬねのはひふへほまみむめもやいゆえよわん"
-        MsgBoxClass.Show(msg, "タイトル", buttons, icon, MessageBoxDefaultButton.Button1, 0, bln)
+        MsgBoxClass.Show(msg, "タイトル", buttons, icon, MessageBoxDefaultButton.Button1, 0, blnLarge)
 
         msg = ""
         startChar = "亜"
@@ -104,7 +104,7 @@ Public Class Form1
             msg &= Chr(Asc(startChar) + offset)
             If offset = 9 Then msg &= vbCrLf
         Next
-        MsgBoxClass.Show(msg, "タイトル", buttons, icon, MessageBoxDefaultButton.Button1, 0, bln)
+        MsgBoxClass.Show(msg, "タイトル", buttons, icon, MessageBoxDefaultButton.Button1, 0, blnLarge)
 
         MsgBoxClass.Enable = True
     End Sub
